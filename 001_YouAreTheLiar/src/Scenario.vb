@@ -15,7 +15,7 @@ Public Class Scenario
     Public Sub New(ByVal FileName As String)
         ' Only a file name is taken here and it is looked up in the Scenarios folder, while Save
         ' takes a full path.
-        Dim filePath As String = Application.StartupPath & "\Scenarios\" & FileName
+        Dim filePath As String = Path.Combine(Application.StartupPath, "Scenarios", FileName)
         DataSet = New DataSet("Scenario")
         Dim fs = New FileStream(filePath, FileMode.Open)
         Dim csp = Aes.Create()

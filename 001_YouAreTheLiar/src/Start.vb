@@ -44,7 +44,7 @@ Public Class Start
     ''' </summary>
     Private Sub RefreshScenarioList()
 
-        Dim files As String() = IO.Directory.GetFiles(Application.StartupPath & "Scenarios", "*.URTLsc")
+        Dim files As String() = IO.Directory.GetFiles(Path.Combine(Application.StartupPath, "Scenarios"), "*.URTLSc")
 
         Me.cmbScenarios.Items.Clear()
 

@@ -62,8 +62,8 @@ Public Class ConvertProgressDialog
 
     'データエラーチェック
     Private Function IsDataError() As Boolean
-        Dim pi = Menu.ProjData.DataSet.Tables("project_info")
-        Dim st = Menu.ProjData.DataSet.Tables("stages")
+        Dim pi = ProjData.DataSet.Tables("project_info")
+        Dim st = ProjData.DataSet.Tables("stages")
 
         ' The return value counts the rows in this list, so leftover rows from an earlier run
         ' would block output.
@@ -153,7 +153,7 @@ Public Class ConvertProgressDialog
             Me.Refresh()
 
             ' Witnesses and statements are looked up by the stage id column, not by seq.
-            Dim vc = Menu.ProjData.GetAllVictimsByStageId(r.Item("id"))
+            Dim vc = ProjData.GetAllVictimsByStageId(r.Item("id"))
 
             '証言者
             If vc.Length = 0 Then
@@ -182,7 +182,7 @@ Public Class ConvertProgressDialog
             'イベント処理を受け付ける
             Me.Refresh()
 
-            Dim sps = Menu.ProjData.GetAllSpeechesByStageId(r.Item("id"))
+            Dim sps = ProjData.GetAllSpeechesByStageId(r.Item("id"))
 
             '証言
             If sps.Length = 0 Then
@@ -217,10 +217,10 @@ Public Class ConvertProgressDialog
 
     'データ変換／ファイル出力
     Private Sub ConvertAndOutput()
-        Dim pi = Menu.ProjData.DataSet.Tables("project_info")
-        Dim st = Menu.ProjData.DataSet.Tables("stages")
-        Dim vc = Menu.ProjData.DataSet.Tables("victims")
-        Dim sp = Menu.ProjData.DataSet.Tables("speeches")
+        Dim pi = ProjData.DataSet.Tables("project_info")
+        Dim st = ProjData.DataSet.Tables("stages")
+        Dim vc = ProjData.DataSet.Tables("victims")
+        Dim sp = ProjData.DataSet.Tables("speeches")
 
         Dim sin As New Scenario()
         Dim scin = sin.DataSet.Tables("scenario_info")
@@ -314,7 +314,7 @@ Public Class ConvertProgressDialog
         End If
 
         'ファイルチェック
-        Return IO.File.Exists(Application.StartupPath & "EditorProjects\" & Menu.ProjName & ".files\" & FileName)
+        Return IO.File.Exists(IO.Path.Combine(Application.StartupPath, "EditorProjects", ProjName & ".files", FileName))
     End Function
 
     ''' <summary>
@@ -329,7 +329,7 @@ Public Class ConvertProgressDialog
 
         ' This path must match the one in FileExists, because IsDataError only confirmed existence
         ' there. Image.FromFile throws on a missing or non-image file.
-        Dim di = Image.FromFile(Application.StartupPath & "EditorProjects\" & Menu.ProjName & ".files\" & FileName)
+        Dim di = Image.FromFile(IO.Path.Combine(Application.StartupPath, "EditorProjects", ProjName & ".files", FileName))
         Dim ic As New ImageConverter()
         ' The bytes come from the decoded image through ImageConverter, not read directly from the
         ' file.

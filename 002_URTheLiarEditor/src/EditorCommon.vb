@@ -41,7 +41,7 @@ Module EditorCommon
     Public Function GetFullPathOfProjFiles(ProjName As String, FileName As String)
         ' Same layout as the paths built in ConvertProgressDialog. Change them together. For
         ' example, project "A" and "t.png" end in "EditorProjects\A.files\t.png".
-        Return Application.StartupPath & "EditorProjects\" & ProjName & ".files\" & FileName
+        Return IO.Path.Combine(Application.StartupPath, "EditorProjects", ProjName & ".files", FileName)
     End Function
 
     ''' <summary>

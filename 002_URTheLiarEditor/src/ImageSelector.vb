@@ -16,13 +16,13 @@ Public Class ImageSelector
     End Sub
 
     Private Sub btnBrowse_Click(sender As Object, e As EventArgs) Handles btnBrowse.Click
-        If ofdImageFile.ShowDialog() = DialogResult.OK Then
+        If ofdImageFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim SelectedFileName As String = ofdImageFile.FileName
             ' Renamed first because File.Copy without overwrite throws when the target exists.
             Dim SelectedFileSafeName As String = EnsureSafeFileName(ofdImageFile.SafeFileName)
-            Dim dirNewProjFiles As String = Application.StartupPath & "EditorProjects\" & ProjName & ".files"
+            Dim dirNewProjFiles As String = IO.Path.Combine(Application.StartupPath, "EditorProjects", ProjName & ".files")
             If Not IO.Directory.Exists(dirNewProjFiles) Then MkDir(dirNewProjFiles)
-            IO.File.Copy(SelectedFileName, dirNewProjFiles & "\" & SelectedFileSafeName)
+            IO.File.Copy(SelectedFileName, IO.Path.Combine(dirNewProjFiles, SelectedFileSafeName))
             ' Set only after the copy succeeds, so a failed copy keeps the previous name.
             txtFileName.Text = SelectedFileSafeName
         End If

@@ -10,7 +10,7 @@ Public Class Menu
         InitializeComponent()
         ProjFileName = ProjName & ".URTLproj"
         ' Qualified because the parameter hides the property.
-        Menu.ProjName = ProjName
+        Me.ProjName = ProjName
         ' ProjFileName must be set first because EditorProjects is built from it.
         ProjData = New EditorProjects(ProjFileName)
         txtProjFileName.Text = ProjFileName
@@ -37,7 +37,7 @@ Public Class Menu
     End Sub
 
     Private Sub picExportScenario_Click(sender As Object, e As EventArgs) Handles picExportScenario.Click
-        sfdScenarioFile.InitialDirectory = Application.StartupPath & "Scenarios"
+        sfdScenarioFile.InitialDirectory = IO.Path.Combine(Application.StartupPath, "Scenarios")
         ' This is only a suggestion. The converter gets whatever path the user confirms.
         sfdScenarioFile.FileName = ProjName & ".URTLSc"
         If sfdScenarioFile.ShowDialog() = DialogResult.OK Then

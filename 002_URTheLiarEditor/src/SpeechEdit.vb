@@ -19,20 +19,20 @@ Public Class SpeechEdit
     Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.Click
         ' The new seq is the stage's speech count plus one, so with 3 speeches it gets 4. This
         ' holds only while seqs run 1 to n without gaps.
-        Dim cnt As Integer = Menu.ProjData.DataSet.Tables("speeches").AsEnumerable().
+        Dim cnt As Integer = ProjData.DataSet.Tables("speeches").AsEnumerable().
         Where(Function(r) r("stageId") = StageEdit.StageId).AsDataView.ToTable.Rows.Count + 1
         ' Values are matched to columns by position: stageId, seq, victimId, content.
-        Menu.ProjData.DataSet.Tables("speeches").Rows.Add(StageEdit.StageId, cnt, cmbVictim.SelectedValue, txtContent.Text)
+        ProjData.DataSet.Tables("speeches").Rows.Add(StageEdit.StageId, cnt, cmbVictim.SelectedValue, txtContent.Text)
         RefreshList()
     End Sub
 
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
         ' The list position plus one is used as the seq. This relies on the list showing speeches
         ' in seq order.
-        Dim row = Menu.ProjData.GetSingleRowFromSpeeches(StageEdit.StageId, lvwSpeeches.SelectedItems(0).Index + 1)
+        Dim row = ProjData.GetSingleRowFromSpeeches(StageEdit.StageId, lvwSpeeches.SelectedItems(0).Index + 1)
         row!victimId = cmbVictim.SelectedValue
         row!content = txtContent.Text
-        If Menu.ProjData.UpdateSingleSpeech(row) = False Then
+        If ProjData.UpdateSingleSpeech(row) = False Then
             MsgBox("データの更新がエラーになりました", MsgBoxStyle.Exclamation, )
         End If
         RefreshList()
@@ -42,28 +42,28 @@ Public Class SpeechEdit
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         Dim nm As String = lvwSpeeches.SelectedItems(0).Text
         If MsgBox("証言No." & nm & " を削除しますか？", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
-            Menu.ProjData.DeleteSingleSpeech(StageEdit.StageId, lvwSpeeches.SelectedItems(0).Index + 1)
+            ProjData.DeleteSingleSpeech(StageEdit.StageId, lvwSpeeches.SelectedItems(0).Index + 1)
             ' Deleting leaves a gap in the seqs, and renumbering closes it for the count-plus-one
             ' and index-plus-one lookups.
-            Menu.ProjData.ReSeqSpeeches(StageEdit.StageId)
+            ProjData.ReSeqSpeeches(StageEdit.StageId)
             RefreshList()
         End If
     End Sub
 
     Private Sub btnUp_Click(sender As Object, e As EventArgs) Handles btnUp.Click
-        Menu.ProjData.MoveSpeechRow(StageEdit.StageId, lvwSpeeches.SelectedItems(0).Index, -1)
-        Menu.ProjData.ReSeqSpeeches(StageEdit.StageId)
+        ProjData.MoveSpeechRow(StageEdit.StageId, lvwSpeeches.SelectedItems(0).Index, -1)
+        ProjData.ReSeqSpeeches(StageEdit.StageId)
         RefreshList()
     End Sub
 
     Private Sub btnDown_Click(sender As Object, e As EventArgs) Handles btnDown.Click
-        Menu.ProjData.MoveSpeechRow(StageEdit.StageId, lvwSpeeches.SelectedItems(0).Index, 2)
-        Menu.ProjData.ReSeqSpeeches(StageEdit.StageId)
+        ProjData.MoveSpeechRow(StageEdit.StageId, lvwSpeeches.SelectedItems(0).Index, 2)
+        ProjData.ReSeqSpeeches(StageEdit.StageId)
         RefreshList()
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        Menu.ProjData.Save(Menu.ProjFileName)
+        ProjData.Save(ProjFileName)
         Me.Close()
     End Sub
 
@@ -82,13 +82,13 @@ Public Class SpeechEdit
             txtContent.Text = String.Empty
             Return
         End If
-        Dim row = Menu.ProjData.GetSingleRowFromSpeeches(StageEdit.StageId, CInt(lvwSpeeches.SelectedItems(0).Text))
+        Dim row = ProjData.GetSingleRowFromSpeeches(StageEdit.StageId, CInt(lvwSpeeches.SelectedItems(0).Text))
         cmbVictim.SelectedValue = row("victimId")
         txtContent.Text = row("content")
     End Sub
 
     Private Sub MakeCombo()
-        Dim rows = Menu.ProjData.GetAllVictimsByStageId(StageEdit.StageId)
+        Dim rows = ProjData.GetAllVictimsByStageId(StageEdit.StageId)
         ' CopyToDataTable throws on an empty sequence, so the stage needs at least one witness.
         cmbVictim.DataSource = rows.CopyToDataTable
         cmbVictim.DisplayMember = "name"
@@ -98,11 +98,11 @@ Public Class SpeechEdit
     End Sub
 
     Private Sub RefreshList()
-        Dim rows = Menu.ProjData.GetAllSpeechesByStageId(StageEdit.StageId)
+        Dim rows = ProjData.GetAllSpeechesByStageId(StageEdit.StageId)
         lvwSpeeches.Items.Clear()
         For Each row In rows
             With lvwSpeeches.Items.Add(row!seq)
-                Dim row2 = Menu.ProjData.GetSingleRowFromVictims(StageEdit.StageId, row!victimId)
+                Dim row2 = ProjData.GetSingleRowFromVictims(StageEdit.StageId, row!victimId)
                 .SubItems.Add(row2!name)
                 .SubItems.Add(row!content)
             End With

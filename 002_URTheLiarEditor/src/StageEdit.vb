@@ -29,18 +29,18 @@ Public Class StageEdit
 
     Private Sub btnEditVictims_Click(sender As Object, e As EventArgs) Handles btnEditVictims.Click
         VictimEdit.ShowDialog()
-        Dim allVictims = Menu.ProjData.GetAllVictimsByStageId(StageId)
+        Dim allVictims = ProjData.GetAllVictimsByStageId(StageId)
         RefreshVictimList(allVictims)
     End Sub
 
     Private Sub btnEditSpeeches_Click(sender As Object, e As EventArgs) Handles btnEditSpeeches.Click
         SpeechEdit.ShowDialog()
-        Dim allSpeeches = Menu.ProjData.GetAllSpeechesByStageId(StageId)
+        Dim allSpeeches = ProjData.GetAllSpeechesByStageId(StageId)
         RefreshSpeechList(allSpeeches)
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        Dim target = Menu.ProjData.GetSingleRowFromStages(StageId)
+        Dim target = ProjData.GetSingleRowFromStages(StageId)
         target.Item("title") = txtTitle.Text
         target.Item("class") = cmbClass.SelectedIndex
         target.Item("imageFile") = imgselStage.FileName
@@ -59,11 +59,11 @@ Public Class StageEdit
         End If
 
         ' On failure the project file is not written and the form stays open.
-        If Menu.ProjData.UpdateSingleStage(target) = False Then
+        If ProjData.UpdateSingleStage(target) = False Then
             MsgBox("データの保存がエラーになりました", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        Menu.ProjData.Save(Menu.ProjFileName)
+        ProjData.Save(ProjFileName)
         Close()
     End Sub
 
@@ -75,9 +75,9 @@ Public Class StageEdit
     '           Formのもろもろ
     '-----------------------------------------
     Private Sub SetValues()
-        Dim singleRow = Menu.ProjData.GetSingleRowFromStages(StageId)
-        Dim allVictims = Menu.ProjData.GetAllVictimsByStageId(StageId)
-        Dim allSpeeches = Menu.ProjData.GetAllSpeechesByStageId(StageId)
+        Dim singleRow = ProjData.GetSingleRowFromStages(StageId)
+        Dim allVictims = ProjData.GetAllVictimsByStageId(StageId)
+        Dim allSpeeches = ProjData.GetAllSpeechesByStageId(StageId)
 
         txtTitle.Text = singleRow.Item("title")
         ' The stored class must be -1 to 4, matching the five star entries, or setting
@@ -85,12 +85,12 @@ Public Class StageEdit
         cmbClass.SelectedIndex = singleRow.Item("class")
         ' A stored image file that no longer exists is cleared here, so the next save writes an
         ' empty name.
-        If File.Exists(EditorCommon.GetFullPathOfProjFiles(Menu.ProjName, singleRow.Item("imageFile"))) Then
+        If File.Exists(EditorCommon.GetFullPathOfProjFiles(ProjName, singleRow.Item("imageFile"))) Then
             imgselStage.FileName = singleRow.Item("imageFile")
         Else
             imgselStage.FileName = String.Empty
         End If
-        imgselStage.ProjName = Menu.ProjName
+        imgselStage.ProjName = ProjName
         txtIntroduction.Text = singleRow.Item("introduction")
 
         RefreshVictimList(allVictims)
@@ -102,7 +102,7 @@ Public Class StageEdit
 
         If chkPostAnswer.Checked Then
             txtPostText.Text = singleRow.Item("postText")
-            If File.Exists(EditorCommon.GetFullPathOfProjFiles(Menu.ProjName, singleRow.Item("postImageFile"))) Then
+            If File.Exists(EditorCommon.GetFullPathOfProjFiles(ProjName, singleRow.Item("postImageFile"))) Then
                 imgselPostImage.FileName = singleRow.Item("postImageFile")
             Else
                 imgselPostImage.FileName = String.Empty
@@ -112,7 +112,7 @@ Public Class StageEdit
             imgselPostImage.FileName = String.Empty
         End If
 
-        imgselPostImage.ProjName = Menu.ProjName
+        imgselPostImage.ProjName = ProjName
         CorrectVictim = singleRow.Item("correctId")
         ' CheckedChanged fires only when the value changes, so if the box stays unchecked the
         ' handler never runs; this call disables the post-answer fields in that case.

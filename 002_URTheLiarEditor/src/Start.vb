@@ -40,8 +40,8 @@ Public Class Start
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
         ' SelectedItems(0) is valid only because btnEdit is enabled only while a row is selected.
         Dim fname As String = lvwProjects.SelectedItems(0).Text
-        ' Item text always ends in the .URTLProj extension from the search pattern, so only the
-        ' text after the last dot is cut, e.g. "quiz.v2.URTLProj" gives "quiz.v2".
+        ' Item text always ends in the .URTLproj extension from the search pattern, so only the
+        ' text after the last dot is cut, e.g. "quiz.v2.URTLproj" gives "quiz.v2".
         OpenMenu(fname.Substring(0, fname.LastIndexOf(".")))
     End Sub
 
@@ -83,8 +83,9 @@ Public Class Start
     ''' プロジェクト一覧を再読込する
     ''' </summary>
     Private Sub RefreshList()
-        ' On Windows the pattern match ignores case, so files saved as ".URTLproj" are listed.
-        Dim files As String() = IO.Directory.GetFiles(Application.StartupPath & "EditorProjects", "*.URTLProj")
+        ' The pattern names the ".URTLproj" extension that new projects are written with; on Linux
+        ' the match is case-sensitive.
+        Dim files As String() = IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, "EditorProjects"), "*.URTLproj")
 
         lvwProjects.Items.Clear()
         For Each file As String In files

@@ -122,7 +122,7 @@ Partial Class VictimEdit
         '
         Me.imgselVictim.FileName = ""
         Me.imgselVictim.Font = New System.Drawing.Font("メイリオ", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point)
-        Me.imgselVictim.ImageType = URTheLiarEditor.ImageSelector.eType.Victim
+        Me.imgselVictim.ImageType = URTheLiarEditor.EditorCommon.ImageTypes.Victim
         Me.imgselVictim.Location = New System.Drawing.Point(93, 36)
         Me.imgselVictim.Name = "imgselVictim"
         Me.imgselVictim.ProjName = ""

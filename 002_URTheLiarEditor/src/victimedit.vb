@@ -1,6 +1,6 @@
 Public Class VictimEdit
     Private Sub VictimEdit_Load(sender As Object, e As EventArgs) Handles Me.Load
-        imgselVictim.ProjName = Menu.ProjName
+        imgselVictim.ProjName = ProjName
 
         Call RefreshList()
     End Sub
@@ -22,7 +22,7 @@ Public Class VictimEdit
     Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.Click
         'SEQ値を求めておく
         Dim t As Data.DataTable =
-            (From r In Menu.ProjData.DataSet.Tables("victims")
+            (From r In ProjData.DataSet.Tables("victims")
              Where r("stageId") = StageEdit.StageId).AsDataView.ToTable
 
         'victimIDを求めておく
@@ -30,13 +30,13 @@ Public Class VictimEdit
         ' Keep drawing random IDs until one is not already used by a victim.
         Do
             victimId = EditorCommon.GenerateIdString(6)
-        Loop While Menu.ProjData.ExistsVictimId(victimId)
+        Loop While ProjData.ExistsVictimId(victimId)
 
         'データテーブルへのデータの追加
         Dim seq As Integer = t.Rows.Count + 1
         ' The values must follow the victims table's column order: stageId, victimId, seq, name,
         ' imageFile.
-        Menu.ProjData.DataSet.Tables("victims").Rows.Add(
+        ProjData.DataSet.Tables("victims").Rows.Add(
             {StageEdit.StageId,
              victimId,
              seq,
@@ -48,12 +48,12 @@ Public Class VictimEdit
 
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
         Dim r As DataRow =
-            Menu.ProjData.GetSingleRowFromVictims(StageEdit.StageId, CType(lvwVictims.SelectedItems(0).Tag, String))
+            ProjData.GetSingleRowFromVictims(StageEdit.StageId, CType(lvwVictims.SelectedItems(0).Tag, String))
 
         r.Item("name") = txtName.Text
         r.Item("imageFile") = imgselVictim.FileName
 
-        If Not Menu.ProjData.UpdateSingleVictim(r) Then
+        If Not ProjData.UpdateSingleVictim(r) Then
             MsgBox("データの更新がエラーになりました", MsgBoxStyle.Exclamation)
         End If
 
@@ -64,25 +64,25 @@ Public Class VictimEdit
         Dim name As String = lvwVictims.SelectedItems(0).SubItems(1).Text
         ' DefaultButton2 makes "No" the default, so pressing Enter does not delete.
         If MsgBox("「" & name & "」を削除しますか？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
-            Menu.ProjData.DeleteSingleVictim(StageEdit.StageId, CType(lvwVictims.SelectedItems(0).Tag, String))
-            Menu.ProjData.ReSeqVictims(StageEdit.StageId)
+            ProjData.DeleteSingleVictim(StageEdit.StageId, CType(lvwVictims.SelectedItems(0).Tag, String))
+            ProjData.ReSeqVictims(StageEdit.StageId)
 
             Call RefreshList()
         End If
     End Sub
 
     Private Sub btnUp_Click(sender As Object, e As EventArgs) Handles btnUp.Click
-        Menu.ProjData.MoveVictimRow(StageEdit.StageId, lvwVictims.SelectedItems(0).Index, -1)
+        ProjData.MoveVictimRow(StageEdit.StageId, lvwVictims.SelectedItems(0).Index, -1)
 
-        Menu.ProjData.ReSeqVictims(StageEdit.StageId)
+        ProjData.ReSeqVictims(StageEdit.StageId)
 
         Call RefreshList()
     End Sub
 
     Private Sub btnDown_Click(sender As Object, e As EventArgs) Handles btnDown.Click
-        Menu.ProjData.MoveVictimRow(StageEdit.StageId, lvwVictims.SelectedItems(0).Index, +2)
+        ProjData.MoveVictimRow(StageEdit.StageId, lvwVictims.SelectedItems(0).Index, +2)
 
-        Menu.ProjData.ReSeqVictims(StageEdit.StageId)
+        ProjData.ReSeqVictims(StageEdit.StageId)
 
         Call RefreshList()
 
@@ -100,7 +100,7 @@ Public Class VictimEdit
     ''' whole project file before closing.
     ''' </summary>
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        Menu.ProjData.Save(Menu.ProjFileName)
+        ProjData.Save(ProjFileName)
 
         Me.Close()
     End Sub
@@ -127,14 +127,14 @@ Public Class VictimEdit
         End If
 
         Dim r As DataRow =
-            Menu.ProjData.GetSingleRowFromVictims(StageEdit.StageId, CType(lvwVictims.SelectedItems(0).Tag, String))
+            ProjData.GetSingleRowFromVictims(StageEdit.StageId, CType(lvwVictims.SelectedItems(0).Tag, String))
 
         txtName.Text = r.Item("name")
         imgselVictim.FileName = r.Item("imageFile")
 
     End Sub
     Private Sub RefreshList()
-        Dim r As DataRow() = Menu.ProjData.GetAllVictimsByStageId(StageEdit.StageId)
+        Dim r As DataRow() = ProjData.GetAllVictimsByStageId(StageEdit.StageId)
         lvwVictims.Items.Clear()
 
         For Each row In r
