@@ -1,0 +1,80 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives the programs' forms as a user would, and writes the files they read.
+''' </summary>
+Public Module Helpers
+
+    ''' <summary>
+    ''' Runs Act on the first visible form of type T as soon as it shows. It polls from a timer, so
+    ''' it also runs inside the message loop of a modal dialog that the test opened.
+    ''' </summary>
+    Public Sub WhenShown(Of T As Form)(Act As Action(Of T), Optional Match As Func(Of T, Boolean) = Nothing)
+        Dim tm As New Timer With {.Interval = 20}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible AndAlso (Match Is Nothing OrElse Match(x)))
+                                If f Is Nothing Then Return
+                                tm.Stop()
+                                Act(f)
+                            End Sub
+        tm.Start()
+    End Sub
+
+    ''' <summary>Clicks the button with this text somewhere on the form (MsgBox, InputBox).</summary>
+    Public Sub ClickButton(Parent As Control, Text As String)
+        For Each c As Control In Parent.Controls
+            If TypeOf c Is Button AndAlso c.Text = Text Then CType(c, Button).PerformClick() : Return
+            ClickButton(c, Text)
+        Next
+    End Sub
+
+    ''' <summary>Answers the next MsgBox with the button of this text.</summary>
+    Public Sub AnswerMsgBox(Text As String, Optional Seen As List(Of String) = Nothing)
+        WhenShown(Of Form)(Sub(f)
+                               If Seen IsNot Nothing Then Seen.Add(f.Controls.OfType(Of Label).Select(Function(l) l.Text).FirstOrDefault)
+                               ClickButton(f, Text)
+                           End Sub, Function(f) f.GetType.Name = "MessageBoxForm")
+    End Sub
+
+    ''' <summary>Clicks a control that has no PerformClick, such as a PictureBox.</summary>
+    Public Sub ClickOn(c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Presses and releases a key on the form.</summary>
+    Public Sub PressKey(f As Form, Key As Keys)
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Key)})
+    End Sub
+
+    ''' <summary>An empty folder beside the entry exe, as the programs find them.</summary>
+    Public Function EmptyFolder(Name As String) As String
+        Dim dir = IO.Path.Combine(Application.StartupPath, Name)
+        If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
+        IO.Directory.CreateDirectory(dir)
+        Return dir
+    End Function
+
+    ''' <summary>
+    ''' Writes a scenario through Scenario.Save into the Scenarios folder: stages S1, S2, ... with the
+    ''' witnesses SnV1 to SnV3 and one statement each; the liar is SnV2. No pictures.
+    ''' </summary>
+    Public Function SaveScenario(FileName As String, Title As String, Optional Stages As Integer = 2) As YouAreTheLiar.Scenario
+        Dim sc As New YouAreTheLiar.Scenario
+        With sc.DataSet
+            .Tables("scenario_info").Rows.Add(Title, "作者" & Title, "コメント" & Title, Nothing)
+            For s = 1 To Stages
+                .Tables("stages").Rows.Add("S" & s, s, "問題" & s, s - 1, Nothing, "導入" & s, "S" & s & "V2", "解説" & s, Nothing)
+                For v = 1 To 3
+                    .Tables("victims").Rows.Add("S" & s, "S" & s & "V" & v, v, "人物" & s & v, Nothing)
+                    .Tables("speeches").Rows.Add("S" & s, v, "S" & s & "V" & v, "発言" & s & v)
+                Next
+            Next
+        End With
+        IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "Scenarios"))
+        sc.Save(IO.Path.Combine(Application.StartupPath, "Scenarios", FileName))
+        Return sc
+    End Function
+
+End Module
