@@ -77,4 +77,17 @@ Public Module Helpers
         Return sc
     End Function
 
+    ''' <summary>The bytes of a PNG picture of this size.</summary>
+    Public Function PngBytes(Width As Integer, Height As Integer) As Byte()
+        Using bmp As New Bitmap(Width, Height), ms As New IO.MemoryStream
+            bmp.Save(ms, Imaging.ImageFormat.Png)
+            Return ms.ToArray
+        End Using
+    End Function
+
+    ''' <summary>The texts of a list view, a row each.</summary>
+    Public Function Rows(List As ListView) As String()()
+        Return List.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray).ToArray
+    End Function
+
 End Module

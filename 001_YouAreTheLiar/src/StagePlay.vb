@@ -237,6 +237,8 @@ Public Class StagePlay
         pnlSpeechLists.Controls.Clear()
         ' The old stage's controls are removed first so that the new lists are not laid over them.
         pnlVictims.Controls.Clear()
+        ' No witness of the new stage is picked yet, so 解答 waits for a picture click again.
+        btnAnswer.Enabled = False
 
         ' コントロール初期処理呼出し
         InitControls()

@@ -32,6 +32,12 @@ Public Class Start
 
     End Sub
 
+    Private Sub btnRefreshList_Click(sender As Object, e As EventArgs) Handles btnRefreshList.Click
+
+        Me.RefreshScenarioList()
+
+    End Sub
+
     Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click
 
         Dim frmSs As New StageSelect(CType(Me.cmbScenarios.SelectedValue, String))
