@@ -30,12 +30,30 @@ Public Module Helpers
         Next
     End Sub
 
-    ''' <summary>Answers the next MsgBox with the button of this text.</summary>
+    ''' <summary>Answers the next MsgBox with the button of this text; Seen counts the boxes.</summary>
     Public Sub AnswerMsgBox(Text As String, Optional Seen As List(Of String) = Nothing)
         WhenShown(Of Form)(Sub(f)
-                               If Seen IsNot Nothing Then Seen.Add(f.Controls.OfType(Of Label).Select(Function(l) l.Text).FirstOrDefault)
+                               If Seen IsNot Nothing Then Seen.Add(f.Text)
                                ClickButton(f, Text)
                            End Sub, Function(f) f.GetType.Name = "MessageBoxForm")
+    End Sub
+
+    ''' <summary>Types the answer into the next InputBox and presses OK, or Cancel for Nothing.</summary>
+    Public Sub AnswerInputBox(Answer As String)
+        WhenShown(Of Form)(Sub(f)
+                               If Answer Is Nothing Then ClickButton(f, "Cancel") : Return
+                               f.Controls.OfType(Of TextBox).Single.Text = Answer
+                               ClickButton(f, "OK")
+                           End Sub, Function(f) f.GetType = GetType(Form) AndAlso f.Controls.OfType(Of TextBox).Any)
+    End Sub
+
+    ''' <summary>Types a full path as the file name of the next open or save dialog and confirms it.</summary>
+    Public Sub AnswerFileDialog(FullPath As String)
+        WhenShown(Of Form)(Sub(f)
+                               f.Controls.OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FullPath
+                               ClickButton(f, "Open")
+                               ClickButton(f, "Save")
+                           End Sub, Function(f) f.GetType.Name = "DialogForm")
     End Sub
 
     ''' <summary>Clicks a control that has no PerformClick, such as a PictureBox.</summary>

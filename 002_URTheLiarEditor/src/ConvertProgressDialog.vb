@@ -82,6 +82,8 @@ Public Class ConvertProgressDialog
         'イベント処理を受け付ける
         Me.Refresh()
 
+        ' The checks of the info row need the row, which is listed above when missing.
+        If pi.Rows.Count > 0 Then
         'タイトル名未設定
         If String.IsNullOrEmpty(pi.Rows(0)("title")) = True Then
             Me.lvwErrors.Items.Add("基本情報").SubItems.Add("タイトルが未設定")
@@ -101,6 +103,7 @@ Public Class ConvertProgressDialog
         'タイトルイメージ無し
         If Me.FileExists(pi.Rows(0)("imageFile")) = False Then
             Me.lvwErrors.Items.Add("基本情報").SubItems.Add("タイトルイメージファイルが存在しない")
+        End If
         End If
 
         'イベント処理を受け付ける

@@ -322,7 +322,9 @@ Public Class EditorProjects
         oldRow = Victims.ToArray()(index)
         newRow = VictimTable.NewRow()
         newRow.ItemArray = Victims.ToArray()(index).ItemArray
-        VictimTable.Rows.InsertAt(newRow, direction_index)
+        ' direction_index counts this stage's rows too, so the copy goes before the table row of
+        ' this stage's row at direction_index, or at the end of the table past its last row.
+        VictimTable.Rows.InsertAt(newRow, If(direction_index < Victims.Count, VictimTable.Rows.IndexOf(Victims.ToArray()(direction_index)), VictimTable.Rows.Count))
         VictimTable.Rows.Remove(oldRow)
     End Sub
 
@@ -428,7 +430,8 @@ Public Class EditorProjects
         oldRow = Speeches.ToArray()(index)
         newRow = SpeechTable.NewRow()
         newRow.ItemArray = Speeches.ToArray()(index).ItemArray
-        SpeechTable.Rows.InsertAt(newRow, direction_index)
+        ' As in MoveVictimRow, direction_index counts only this stage's rows.
+        SpeechTable.Rows.InsertAt(newRow, If(direction_index < Speeches.Count, SpeechTable.Rows.IndexOf(Speeches.ToArray()(direction_index)), SpeechTable.Rows.Count))
         SpeechTable.Rows.Remove(oldRow)
     End Sub
 

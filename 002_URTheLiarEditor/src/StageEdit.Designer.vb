@@ -53,7 +53,7 @@ Partial Class StageEdit
         Me.TableLayoutPanel1.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 200.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 200.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 100.0!))
-        Me.TableLayoutPanel1.Controls.Add(Me.Label8, 1, 7)
+        Me.TableLayoutPanel1.Controls.Add(Me.Label8, 0, 8)
         Me.TableLayoutPanel1.Controls.Add(Me.Label7, 0, 7)
         Me.TableLayoutPanel1.Controls.Add(Me.Label6, 0, 5)
         Me.TableLayoutPanel1.Controls.Add(Me.Label5, 0, 4)

@@ -29,12 +29,17 @@ Public Class StageEdit
 
     Private Sub btnEditVictims_Click(sender As Object, e As EventArgs) Handles btnEditVictims.Click
         VictimEdit.ShowDialog()
+        ' Disposed so the next stage gets a new form: under Mono, showing this one again selects
+        ' the row left selected for the previous stage before Load refreshes the list.
+        VictimEdit.Dispose()
         Dim allVictims = ProjData.GetAllVictimsByStageId(StageId)
         RefreshVictimList(allVictims)
     End Sub
 
     Private Sub btnEditSpeeches_Click(sender As Object, e As EventArgs) Handles btnEditSpeeches.Click
         SpeechEdit.ShowDialog()
+        ' Disposed for the same reason as VictimEdit above.
+        SpeechEdit.Dispose()
         Dim allSpeeches = ProjData.GetAllSpeechesByStageId(StageId)
         RefreshSpeechList(allSpeeches)
     End Sub
