@@ -429,4 +429,21 @@ Public Class EditorTests
         Assert.Equal({10, 2, 9}, t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("seq"))))
     End Sub
 
+    <Fact>
+    Public Sub F1AsksTheHelpViewerForEachScreensTopic()
+        OpenProject("quiz", "ST0001")
+        Dim asked = HelpViewerArguments(8, Sub()
+                                               Using s As New URTheLiarEditor.Start, m As New URTheLiarEditor.Menu("quiz"), i As New ScenarioInfoEdit, l As New StageList,
+                                                     e As New StageEdit("ST0001"), v As New VictimEdit, p As New SpeechEdit, c As New ConvertProgressDialog("x.URTLSc")
+                                                   For Each f As Form In {s, m, i, l, e, v, p, c}
+                                                       PressKey(f, Keys.F1)
+                                                   Next
+                                               End Using
+                                           End Sub)
+        Dim topics = {"031_projectlist.html", "032_menu.html", "033_scenarioinfo.html", "034_stagelist.html",
+                      "035_stageedit.html", "036_victimedit.html", "037_speechedit.html", "038_howtodeploy.html"}
+        Assert.Equal(topics.Select(Function(t) "YouAreTheLiar.chm::/" & t), asked)
+        Assert.Subset(HelpFilePages.ToHashSet, topics.ToHashSet)
+    End Sub
+
 End Class

@@ -108,4 +108,34 @@ Public Module Helpers
         Return List.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray).ToArray
     End Function
 
+    ''' <summary>
+    ''' The arguments that F1 passes to the help viewer while Press runs: MONO_HELP_VIEWER names a
+    ''' script that writes each argument it gets into a log.
+    ''' </summary>
+    Public Function HelpViewerArguments(Count As Integer, Press As Action) As String()
+        Dim log = IO.Path.Combine(Application.StartupPath, "help.log")
+        Dim script = IO.Path.Combine(Application.StartupPath, "record-help.sh")
+        IO.File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & log & """" & vbLf)
+        Process.Start("chmod", "+x """ & script & """").WaitForExit()
+        IO.File.Delete(log)
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", script)
+        Press()
+        Dim lines As String() = {}
+        For i = 1 To 100
+            If IO.File.Exists(log) Then lines = IO.File.ReadAllLines(log)
+            If lines.Length >= Count Then Exit For
+            Threading.Thread.Sleep(50)
+        Next
+        Return lines.OrderBy(Function(l) l).ToArray
+    End Function
+
+    ''' <summary>The pages of the YouAreTheLiar.chm beside the exe, read with extract_chmLib.</summary>
+    Public Function HelpFilePages() As String()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "chm-" & Guid.NewGuid.ToString)
+        Dim extract = Process.Start(New ProcessStartInfo("extract_chmLib", """" & IO.Path.Combine(Application.StartupPath, "YouAreTheLiar.chm") & """ """ & dir & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        extract.StandardOutput.ReadToEnd()
+        extract.WaitForExit()
+        Return IO.Directory.GetFiles(dir, "*.html").Select(Function(f) IO.Path.GetFileName(f)).ToArray
+    End Function
+
 End Module

@@ -184,4 +184,19 @@ Public Class PlayerTests
         Assert.Equal("", back.GetScenarioInfo("title"))
     End Sub
 
+    <Fact>
+    Public Sub F1AsksTheHelpViewerForEachScreensTopic()
+        SaveScenario("a.URTLSc", "タイトルA")
+        Dim asked = HelpViewerArguments(4, Sub()
+                                               Using s As New Start, l As New StageSelect("a.URTLSc"), p As New StagePlay("a.URTLSc", "S1"), a As New PostAnswer("S1V1")
+                                                   For Each f As Form In {s, l, p, a}
+                                                       PressKey(f, Keys.F1)
+                                                   Next
+                                               End Using
+                                           End Sub)
+        Dim topics = {"022_scenarioselect.html", "023_stagelist.html", "024_stage.html", "024_stage.html"}
+        Assert.Equal(topics.Select(Function(t) "YouAreTheLiar.chm::/" & t), asked)
+        Assert.Subset(HelpFilePages.ToHashSet, topics.ToHashSet)
+    End Sub
+
 End Class

@@ -52,7 +52,7 @@ Public Class StagePlay
     Private Sub StagePlay_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
 
         ' ヘルプ表示 : F1キー押下
-        If e.KeyData = Keys.F1 Then Help.ShowHelp(Me, "YouAreTheLiar.chm", HelpNavigator.Topic, "024_stage.html")
+        If e.KeyData = Keys.F1 Then Help.ShowHelp(Me, "YouAreTheLiar.chm", "024_stage.html")
 
     End Sub
 

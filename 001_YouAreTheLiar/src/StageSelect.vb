@@ -31,7 +31,7 @@ Public Class StageSelect
         ' KeyPreview is set on the form, so F1 reaches here whichever control has focus.
         If e.KeyData = Keys.F1 Then
             System.Windows.Forms.Help.ShowHelp(Me, "YouAreTheLiar.chm",
-                                                HelpNavigator.Topic, "023_stagelist.html")
+                                                "023_stagelist.html")
         End If
 
     End Sub

@@ -15,7 +15,7 @@ Public Class Start
 
         If e.KeyData = Keys.F1 Then
             System.Windows.Forms.Help.ShowHelp(Me, "YouAreTheLiar.chm",
-                                                HelpNavigator.Topic, "022_scenarioselect.html")
+                                                "022_scenarioselect.html")
         End If
 
     End Sub

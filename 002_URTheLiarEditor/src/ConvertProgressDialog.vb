@@ -49,7 +49,7 @@ Public Class ConvertProgressDialog
         ' button has focus.
         If e.KeyData = Keys.F1 Then
             'ヘルプ呼び出し
-            Help.ShowHelp(Me, "YouAreTheLiar.chm", HelpNavigator.Topic, "038_howtodeploy.html")
+            Help.ShowHelp(Me, "YouAreTheLiar.chm", "038_howtodeploy.html")
         End If
     End Sub
 

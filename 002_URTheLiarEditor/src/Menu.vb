@@ -24,7 +24,7 @@ Public Class Menu
     Private Sub Menu_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
         ' The designer sets KeyPreview, so F1 reaches here even when a child control has focus.
         If e.KeyData = Keys.F1 Then
-            Help.ShowHelp(Me, "YouAreTheLiar.chm", HelpNavigator.Topic, "032_menu.html")
+            Help.ShowHelp(Me, "YouAreTheLiar.chm", "032_menu.html")
         End If
     End Sub
 

@@ -14,7 +14,7 @@ Public Class ScenarioInfoEdit
     Private Sub ScenarioInfoEdit_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
         ' KeyPreview is on, so F1 reaches the form even when a child control has focus.
         If e.KeyData = Keys.F1 Then
-            Help.ShowHelp(Me, "YouAreTheLiar.chm", HelpNavigator.Topic, "033_scenarioinfo.html")
+            Help.ShowHelp(Me, "YouAreTheLiar.chm", "033_scenarioinfo.html")
         End If
     End Sub
 

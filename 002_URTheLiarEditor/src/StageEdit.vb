@@ -23,7 +23,7 @@ Public Class StageEdit
     Private Sub XXX_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
         ' KeyPreview is on, so F1 reaches the form even when a child control has focus.
         If e.KeyData = Keys.F1 Then
-            Help.ShowHelp(Me, "YouAreTheLiar.chm", HelpNavigator.Topic, "035_stageedit.html")
+            Help.ShowHelp(Me, "YouAreTheLiar.chm", "035_stageedit.html")
         End If
     End Sub
 

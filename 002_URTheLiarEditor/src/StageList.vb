@@ -9,7 +9,7 @@ Public Class StageList
     Private Sub StageList_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
         ' KeyPreview is on, so F1 reaches the form even when a child control has focus.
         If e.KeyData = Keys.F1 Then
-            Help.ShowHelp(Me, "YouAreTheLiar.chm", HelpNavigator.Topic,
+            Help.ShowHelp(Me, "YouAreTheLiar.chm",
                           "034_stagelist.html")
         End If
     End Sub

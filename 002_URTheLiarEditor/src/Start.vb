@@ -17,7 +17,7 @@ Public Class Start
     Private Sub Start_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
         ' KeyPreview is on, so F1 reaches the form while a control has focus.
         If e.KeyData = Keys.F1 Then
-            Help.ShowHelp(Me, "YouAreTheLiar.chm", HelpNavigator.Topic, "031_projectlist.html")
+            Help.ShowHelp(Me, "YouAreTheLiar.chm", "031_projectlist.html")
         End If
     End Sub
 

@@ -7,7 +7,7 @@ Public Class VictimEdit
 
     Private Sub VictimEdit_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
         ' KeyPreview is on, so F1 opens this topic even while a child control has focus.
-        If e.KeyData = Keys.F1 Then Help.ShowHelp(Me, "YouAreTheLiar.chm", HelpNavigator.Topic, "036_victimedit.html")
+        If e.KeyData = Keys.F1 Then Help.ShowHelp(Me, "YouAreTheLiar.chm", "036_victimedit.html")
     End Sub
 
     Private Sub lvwVictims_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lvwVictims.SelectedIndexChanged
