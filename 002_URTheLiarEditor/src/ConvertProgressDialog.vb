@@ -317,7 +317,7 @@ Public Class ConvertProgressDialog
         End If
 
         'ファイルチェック
-        Return IO.File.Exists(IO.Path.Combine(Application.StartupPath, "EditorProjects", ProjName & ".files", FileName))
+        Return IO.File.Exists(GetFullPathOfProjFiles(ProjName, FileName))
     End Function
 
     ''' <summary>
@@ -332,7 +332,7 @@ Public Class ConvertProgressDialog
 
         ' This path must match the one in FileExists, because IsDataError only confirmed existence
         ' there. Image.FromFile throws on a missing or non-image file.
-        Dim di = Image.FromFile(IO.Path.Combine(Application.StartupPath, "EditorProjects", ProjName & ".files", FileName))
+        Dim di = Image.FromFile(GetFullPathOfProjFiles(ProjName, FileName))
         Dim ic As New ImageConverter()
         ' The bytes come from the decoded image through ImageConverter, not read directly from the
         ' file.

@@ -39,8 +39,8 @@ Module EditorCommon
     ''' <param name="FileName">ファイル名</param>
     ''' <returns>フルパス</returns>
     Public Function GetFullPathOfProjFiles(ProjName As String, FileName As String)
-        ' Same layout as the paths built in ConvertProgressDialog. Change them together. For
-        ' example, project "A" and "t.png" end in "EditorProjects\A.files\t.png".
+        ' ConvertProgressDialog reads the pictures through this too. For example, project "A" and
+        ' "t.png" end in "EditorProjects/A.files/t.png".
         Return IO.Path.Combine(Application.StartupPath, "EditorProjects", ProjName & ".files", FileName)
     End Function
 
