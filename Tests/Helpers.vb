@@ -50,9 +50,16 @@ Public Module Helpers
     ''' <summary>Types a full path as the file name of the next open or save dialog and confirms it.</summary>
     Public Sub AnswerFileDialog(FullPath As String)
         WhenShown(Of Form)(Sub(f)
-                               f.Controls.OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FullPath
-                               ClickButton(f, "Open")
-                               ClickButton(f, "Save")
+                               ' Mono's dialog makes the pictures' thumbnails on a thread that waits on this
+                               ' one, and closing it before they are made hangs; so the answer waits a little.
+                               Dim tm As New Timer With {.Interval = 500}
+                               AddHandler tm.Tick, Sub()
+                                                       tm.Stop()
+                                                       f.Controls.OfType(Of ComboBox).Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FullPath
+                                                       ClickButton(f, "Open")
+                                                       ClickButton(f, "Save")
+                                                   End Sub
+                               tm.Start()
                            End Sub, Function(f) f.GetType.Name = "DialogForm")
     End Sub
 
