@@ -149,6 +149,34 @@ Public Class PlayerTests
         Assert.False(again.ExistsDataForScenario("s.URTLSc", three))
         again.MakeDataForNewScenario("s.URTLSc", three)
         Assert.Equal({0, 0, 0}, {"S1", "S2", "S3"}.Select(Function(id) again.GetStat("s.URTLSc", id)))
+        again.Save()
+
+        ' The record column of the stage list, and a right answer recorded as PostAnswer does.
+        Dim listRecord = Function()
+                             Using s As New StageSelect("s.URTLSc")
+                                 s.Show()
+                                 Return Rows(s.lvwStages).Select(Function(r) r(3)).ToArray
+                             End Using
+                         End Function
+        Dim answerRight = Sub(StageId As String)
+                              Dim st2 As New Statistics
+                              st2.UpdateStat("s.URTLSc", StageId, True)
+                              st2.Save()
+                          End Sub
+
+        ' The same file with fewer stages: the third stage's record goes and a right answer stays.
+        SaveScenario("s.URTLSc", "S")
+        Assert.Equal({"未解答", "未解答"}, listRecord())
+        answerRight("S2")
+        Assert.Equal({"未解答", "正解"}, listRecord())
+
+        ' The same count, but the second stage has a new id, as after a stage is deleted and added.
+        Dim changed = SaveScenario("s.URTLSc", "S")
+        changed.DataSet.Tables("stages").Rows(1)("id") = "S9"
+        changed.Save(Path.Combine(Application.StartupPath, "Scenarios", "s.URTLSc"))
+        Assert.Equal({"未解答", "未解答"}, listRecord())
+        answerRight("S9")
+        Assert.Equal({"未解答", "正解"}, listRecord())
     End Sub
 
     <Fact>

@@ -21,6 +21,9 @@ Public Class StagePlay
     ''' <summary>犯人と思う人物のID</summary>
     Public Property UserAnswer As String
 
+    ''' <summary>The witness picture under the pointer, drawn with a border by VictimImage_Paint</summary>
+    Private HoverVictim As PictureBox
+
     ' CONSTRUCTOR '
     ''' <summary>コンストラクタ</summary>
     ''' <param name="ScId">シナリオID</param>
@@ -84,13 +87,23 @@ Public Class StagePlay
 
     Private Sub VictimImage_MouseEnter(sender As Object, e As EventArgs)
 
-        CType(sender, PictureBox).BorderStyle = BorderStyle.FixedSingle
+        ' The border is painted: under Mono a change of BorderStyle recreates the window, which
+        ' raises leave and enter again and loses clicks.
+        HoverVictim = sender
+        CType(sender, PictureBox).Invalidate()
 
     End Sub
 
     Private Sub VictimImage_MouseLeave(sender As Object, e As EventArgs)
 
-        CType(sender, PictureBox).BorderStyle = BorderStyle.None
+        HoverVictim = Nothing
+        CType(sender, PictureBox).Invalidate()
+
+    End Sub
+
+    Private Sub VictimImage_Paint(sender As Object, e As PaintEventArgs)
+
+        If sender Is HoverVictim Then ControlPaint.DrawBorder(e.Graphics, CType(sender, PictureBox).ClientRectangle, Color.Black, ButtonBorderStyle.Solid)
 
     End Sub
 
@@ -200,6 +213,7 @@ Public Class StagePlay
             ' イベントハンドラの設定
             AddHandler Victims(n).MouseEnter, AddressOf VictimImage_MouseEnter
             AddHandler Victims(n).MouseLeave, AddressOf VictimImage_MouseLeave
+            AddHandler Victims(n).Paint, AddressOf VictimImage_Paint
             AddHandler Victims(n).Click, AddressOf VictimImage_Click
 
             ' 初期値の設定

@@ -30,8 +30,8 @@ Public Class Statistics
         Dim res = DataSet.Tables("user_stats").AsEnumerable.Where(Function(r)
                                                                Return r("scenarioId") = ScenarioId
                                                            End Function).ToList
-        ' Only the row counts are compared, not which stage ids are present.
-        Return res.Count = StageData.Rows.Count
+        ' The stage ids are compared as well as the counts, so a changed stage list is made anew.
+        Return res.Count = StageData.Rows.Count AndAlso StageData.AsEnumerable.All(Function(s) res.Any(Function(r) r("stageId") = s("id")))
     End Function
 
     Public Function GetAllForScenario(ScenarioId As String) As DataRow()
@@ -42,6 +42,10 @@ Public Class Statistics
     End Function
 
     Public Sub MakeDataForNewScenario(ScenarioId As String, tStages As DataTable)
+        ' Rows of stages that the scenario no longer holds are dropped.
+        For Each r In GetAllForScenario(ScenarioId).Where(Function(x) Not tStages.AsEnumerable.Any(Function(s) s("id") = x("stageId")))
+            DataSet.Tables("user_stats").Rows.Remove(r)
+        Next
         For Each dr As DataRow In tStages.Rows
             ' SingleOrDefault throws if a scenario and stage pair already has two rows.
             Dim res = DataSet.Tables("user_stats").AsEnumerable.SingleOrDefault(Function(r)
