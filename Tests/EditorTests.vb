@@ -104,6 +104,7 @@ Public Class EditorTests
                 m.btnBack.PerformClick()
             End Sub)
         start.btnEdit.PerformClick()
+        Assert.False(start.btnEdit.Enabled)
         Assert.Equal({"題名", "作者", "説明"}, reopened)
         Assert.Equal({"quiz.URTLproj", "題名", "1"}, Rows(start.lvwProjects)(0))
         Assert.Equal("作者", New EditorProjects("quiz.URTLproj").GetProjectInfo("author"))

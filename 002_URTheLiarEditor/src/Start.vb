@@ -105,6 +105,7 @@ Public Class Start
         Dim f As Menu = New Menu(ProjName)
         f.ShowDialog()
         ' The list reloads after the dialog closes so edited titles and counts show.
+        btnEdit.Enabled = False
         RefreshList()
     End Sub
 
