@@ -77,6 +77,18 @@ Public Class EditorTests
         Assert.True(startHidden)
         Assert.True(start.Visible)
         Assert.Equal({"quiz.URTLproj", "", "0"}, Rows(start.lvwProjects)(0))
+
+        ' The name of a project that is there already is refused, and that project is kept.
+        Dim kept As New EditorProjects("quiz.URTLproj")
+        kept.UpdateProjectInfo({"題名", "", "", ""})
+        kept.Save("quiz.URTLproj")
+        AnswerInputBox("quiz")
+        AnswerMsgBox("OK", refused)
+        Dim closeMenu = WhenShown(Of URTheLiarEditor.Menu)(Sub(m) m.btnBack.PerformClick())
+        start.btnNew.PerformClick()
+        closeMenu.Stop()
+        Assert.Equal(2, refused.Count)
+        Assert.Equal("題名", New EditorProjects("quiz.URTLproj").GetProjectInfo("title"))
         start.Close()
     End Sub
 

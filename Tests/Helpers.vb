@@ -9,9 +9,10 @@ Public Module Helpers
 
     ''' <summary>
     ''' Runs Act on the first visible form of type T as soon as it shows. It polls from a timer, so
-    ''' it also runs inside the message loop of a modal dialog that the test opened.
+    ''' it also runs inside the message loop of a modal dialog that the test opened. Stopping the
+    ''' timer it returns cancels it.
     ''' </summary>
-    Public Sub WhenShown(Of T As Form)(Act As Action(Of T), Optional Match As Func(Of T, Boolean) = Nothing)
+    Public Function WhenShown(Of T As Form)(Act As Action(Of T), Optional Match As Func(Of T, Boolean) = Nothing) As Timer
         Dim tm As New Timer With {.Interval = 20}
         AddHandler tm.Tick, Sub()
                                 Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible AndAlso (Match Is Nothing OrElse Match(x)))
@@ -20,7 +21,8 @@ Public Module Helpers
                                 Act(f)
                             End Sub
         tm.Start()
-    End Sub
+        Return tm
+    End Function
 
     ''' <summary>Clicks the button with this text somewhere on the form (MsgBox, InputBox).</summary>
     Public Sub ClickButton(Parent As Control, Text As String)

@@ -332,11 +332,12 @@ Public Class ConvertProgressDialog
 
         ' This path must match the one in FileExists, because IsDataError only confirmed existence
         ' there. Image.FromFile throws on a missing or non-image file.
-        Dim di = Image.FromFile(GetFullPathOfProjFiles(ProjName, FileName))
-        Dim ic As New ImageConverter()
-        ' The bytes come from the decoded image through ImageConverter, not read directly from the
-        ' file.
-        Return CType(ic.ConvertTo(di, GetType(Byte())), Byte())
+        Using di = Image.FromFile(GetFullPathOfProjFiles(ProjName, FileName))
+            Dim ic As New ImageConverter()
+            ' The bytes come from the decoded image through ImageConverter, not read directly from the
+            ' file.
+            Return CType(ic.ConvertTo(di, GetType(Byte())), Byte())
+        End Using
     End Function
 
 End Class

@@ -76,7 +76,9 @@ Module EditorCommon
 
         Dim ResultString As String = String.Empty
         Dim roopCount As Integer
-        Dim rnd As New Random()
+        ' Static keeps one generator for all calls: a new one per call is seeded from the clock
+        ' and gives the same id to calls within one tick.
+        Static rnd As New Random()
         ' ColumnCount of 0 or less runs no iterations and returns an empty string.
         For roopCount = 1 To ColumnCount
             ' 62 candidates each time. The default 6 characters give 62^6 = 56,800,235,584

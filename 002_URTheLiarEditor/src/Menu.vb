@@ -43,6 +43,7 @@ Public Class Menu
         If sfdScenarioFile.ShowDialog() = DialogResult.OK Then
             Dim cpd As New ConvertProgressDialog(sfdScenarioFile.FileName)
             cpd.ShowDialog()
+            cpd.Dispose()
         End If
     End Sub
 

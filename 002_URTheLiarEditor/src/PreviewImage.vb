@@ -19,4 +19,8 @@ Public Class PreviewImage
         Height = Size.Height + WinSubH
         picMain.Image = img
     End Sub
+    Private Sub PreviewImage_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' The picture keeps its file open until it is disposed.
+        picMain.Image.Dispose()
+    End Sub
 End Class

@@ -128,6 +128,7 @@ Public Class StageList
     Private Sub OpenStageEdit(StageId As String)
         With New StageEdit(StageId)
             .ShowDialog()
+            .Dispose()
         End With
 
     End Sub

@@ -60,6 +60,11 @@ Public Class Start
                 MsgBox("ファイル名に使用できない文字が含まれています", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
+            ' A project of the same name is kept, not overwritten with an empty one.
+            If IO.File.Exists(IO.Path.Combine(Application.StartupPath, "EditorProjects", fname & ".URTLproj")) Then
+                MsgBox("同じ名前のプロジェクトが既に存在します", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
 
             Dim p As New EditorProjects
             p.Save(fname & ".URTLproj")
@@ -104,6 +109,7 @@ Public Class Start
     Private Sub OpenMenu(ProjName As String)
         Dim f As Menu = New Menu(ProjName)
         f.ShowDialog()
+        f.Dispose()
         ' The list reloads after the dialog closes so edited titles and counts show.
         btnEdit.Enabled = False
         RefreshList()
