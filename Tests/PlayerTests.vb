@@ -189,6 +189,11 @@ Public Class PlayerTests
         Assert.Equal("往復", back.GetScenarioInfo("title"))
         Assert.Equal(sc.DataSet.GetXml, back.DataSet.GetXml)
         Assert.Equal(GetType(Integer), back.DataSet.Tables("stages").Columns("seq").DataType)
+
+        ' A damaged file fails to load and is then free again, so it can be written anew.
+        File.WriteAllBytes(Path.Combine(Application.StartupPath, "Scenarios", "r.URTLSc"), raw.Take(100).ToArray)
+        Assert.ThrowsAny(Of Exception)(Function() New Scenario("r.URTLSc"))
+        SaveScenario("r.URTLSc", "往復")
     End Sub
 
     <Fact>

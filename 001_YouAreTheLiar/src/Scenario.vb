@@ -17,31 +17,34 @@ Public Class Scenario
         ' takes a full path.
         Dim filePath As String = Path.Combine(Application.StartupPath, "Scenarios", FileName)
         DataSet = New DataSet("Scenario")
-        Dim fs = New FileStream(filePath, FileMode.Open)
-        Dim csp = Aes.Create()
-        Dim iv = csp.IV
-        ' The file starts with the unencrypted IV that Save writes, so it replaces the random IV
-        ' from Aes.Create before decryption.
-        fs.Read(iv, 0, iv.Length)
-        Dim cs = New CryptoStream(fs, csp.CreateDecryptor(PlayerCommon.AesKey, iv), CryptoStreamMode.Read)
-        ' In VB the bound is the upper index, so this buffer holds 10,241 bytes.
-        Dim bs = New Byte(1024 * 10) {}
-        Dim ms = New MemoryStream
-        While True
-            Dim bytesLen = cs.Read(bs, 0, bs.Length)
-            If bytesLen <= 0 Then
-                Exit While
-            End If
-            ms.Write(bs, 0, bytesLen)
-        End While
+        Using fs = New FileStream(filePath, FileMode.Open)
+            Dim csp = Aes.Create()
+            Dim iv = csp.IV
+            ' The file starts with the unencrypted IV that Save writes, so it replaces the random IV
+            ' from Aes.Create before decryption.
+            fs.Read(iv, 0, iv.Length)
+            Using cs = New CryptoStream(fs, csp.CreateDecryptor(PlayerCommon.AesKey, iv), CryptoStreamMode.Read)
+                ' In VB the bound is the upper index, so this buffer holds 10,241 bytes.
+                Dim bs = New Byte(1024 * 10) {}
+                Using ms = New MemoryStream
+                    While True
+                        Dim bytesLen = cs.Read(bs, 0, bs.Length)
+                        If bytesLen <= 0 Then
+                            Exit While
+                        End If
+                        ms.Write(bs, 0, bytesLen)
+                    End While
 
-        ms.Seek(0, SeekOrigin.Begin)
-        ' The schema is stored along with the data, so column types such as Byte() and Int32 come
-        ' back unchanged.
-        DataSet.ReadXml(ms, XmlReadMode.ReadSchema)
-        ms.Close()
-        cs.Close()
-        fs.Close()
+                    ms.Seek(0, SeekOrigin.Begin)
+                    ' The schema is stored along with the data, so column types such as Byte() and
+                    ' Int32 come back unchanged.
+                    DataSet.ReadXml(ms, XmlReadMode.ReadSchema)
+                    ms.Close()
+                End Using
+                cs.Close()
+            End Using
+            fs.Close()
+        End Using
     End Sub
 
     Public Sub Save(ByVal FilePath As String)

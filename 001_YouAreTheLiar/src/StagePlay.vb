@@ -248,6 +248,16 @@ Public Class StagePlay
         SpeechData = StageSelect.ScData.DataSet.Tables("speeches").AsEnumerable.Where(Function(r) r("stageId") = StgId).AsDataView.ToTable
 
         ' パネルクリア
+        ' Clear only takes the old stage's controls out of the panels, so they and their pictures
+        ' are disposed here.
+        For Each Old In pnlSpeechLists.Controls.OfType(Of SpeechLine).ToArray()
+            Old.VictimImage.Dispose()
+            Old.Dispose()
+        Next
+        For Each Old In pnlVictims.Controls.OfType(Of Control).ToArray()
+            If TypeOf Old Is PictureBox Then CType(Old, PictureBox).Image.Dispose()
+            Old.Dispose()
+        Next
         pnlSpeechLists.Controls.Clear()
         ' The old stage's controls are removed first so that the new lists are not laid over them.
         pnlVictims.Controls.Clear()
