@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports URTheLiarEditor
 
 Public Class EditorTests
@@ -325,7 +325,7 @@ Public Class EditorTests
             For Each sel In {i.imgselTitle, v.imgselVictim}
                 sel.FindForm.Show()
                 sel.ProjName = "quiz"
-                AnswerFileDialog(picture)
+                AnswerFileDialog(sel.ofdImageFile, picture)
                 sel.btnBrowse.PerformClick()
                 names.Add(sel.FileName)
                 sel.btnPreview.PerformClick()
@@ -348,7 +348,7 @@ Public Class EditorTests
         File.Delete(target)
         Using m As New URTheLiarEditor.Menu("quiz")
             m.Show()
-            AnswerFileDialog(target)
+            AnswerFileDialog(m.sfdScenarioFile, target)
             WhenShown(Of ConvertProgressDialog)(Sub(c)
                                                     errors = Rows(c.lvwErrors)
                                                     status = c.labStatus.Text

@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -49,8 +49,13 @@ Public Module Helpers
                            End Sub, Function(f) f.GetType = GetType(Form) AndAlso f.Controls.OfType(Of TextBox).Any)
     End Sub
 
-    ''' <summary>Types a full path as the file name of the next open or save dialog and confirms it.</summary>
-    Public Sub AnswerFileDialog(FullPath As String)
+    ''' <summary>
+    ''' Types a full path as the file name of this open or save dialog when it next shows, and confirms
+    ''' it. The dialog starts in the path's folder: Mono's starts in the folder it last used, kept in
+    ''' ~/.mono, and refuses any name while that folder is gone.
+    ''' </summary>
+    Public Sub AnswerFileDialog(Dialog As FileDialog, FullPath As String)
+        Dialog.InitialDirectory = IO.Path.GetDirectoryName(FullPath)
         WhenShown(Of Form)(Sub(f)
                                ' Mono's dialog makes the pictures' thumbnails on a thread that waits on this
                                ' one, and closing it before they are made hangs; so the answer waits a little.
