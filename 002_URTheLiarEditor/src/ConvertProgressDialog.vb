@@ -44,7 +44,7 @@ Public Class ConvertProgressDialog
         Me.btnClose.Enabled = True
     End Sub
 
-    Private Sub XXX_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
+    Private Sub ConvertProgressDialog_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
         ' KeyPreview is True in the designer, so F1 reaches the form even while the list or the
         ' button has focus.
         If e.KeyData = Keys.F1 Then

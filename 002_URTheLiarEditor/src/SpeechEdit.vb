@@ -4,7 +4,7 @@ Public Class SpeechEdit
         RefreshList()
     End Sub
 
-    Private Sub XXX_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
+    Private Sub SpeechEdit_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
         If e.KeyData = Keys.F1 Then
             ' KeyPreview lets the form see F1 while a child control has focus.
             Help.ShowHelp(Me, "YouAreTheLiar.chm", "037_speechedit.html")

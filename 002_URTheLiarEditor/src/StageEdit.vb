@@ -20,7 +20,7 @@ Public Class StageEdit
         SetValues()
     End Sub
 
-    Private Sub XXX_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
+    Private Sub StageEdit_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
         ' KeyPreview is on, so F1 reaches the form even when a child control has focus.
         If e.KeyData = Keys.F1 Then
             Help.ShowHelp(Me, "YouAreTheLiar.chm", "035_stageedit.html")
