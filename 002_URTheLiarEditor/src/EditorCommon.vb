@@ -10,8 +10,8 @@ Module EditorCommon
     '画像サイズ
     Public TitleImageSize As New Size(480, 300)
     ''' <summary>
-    ''' ImagePreview uses TitleImageSize only when ImageType is 1. Any other value gets
-    ''' VictimImageSize.
+    ''' ImagePreview uses TitleImageSize only when ImageType is ImageTypes.Title. Any other
+    ''' value gets VictimImageSize.
     ''' </summary>
     Public VictimImageSize As New Size(80, 80)
 
@@ -24,7 +24,7 @@ Module EditorCommon
         'フルパス取得
         Dim path As String = GetFullPathOfProjFiles(ProjName, FileName)
         'サイズ取得
-        Dim size As Size = If(ImageType = 1, TitleImageSize, VictimImageSize)
+        Dim size As Size = If(ImageType = ImageTypes.Title, TitleImageSize, VictimImageSize)
 
         'プレビューウィンドウ生成
         Dim pw As New PreviewImage(path, size)

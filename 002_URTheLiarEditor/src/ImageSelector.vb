@@ -8,7 +8,7 @@ Public Class ImageSelector
             txtFileName.Text = value
         End Set
     End Property
-    Public Property ImageType As Integer = 1
+    Public Property ImageType As Integer = ImageTypes.Title
     Private Sub btnPreview_Click(sender As Object, e As EventArgs) Handles btnPreview.Click
         If Not String.IsNullOrEmpty(FileName) Then
             ImagePreview(ProjName, FileName, ImageType)

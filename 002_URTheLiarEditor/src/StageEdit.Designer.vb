@@ -205,7 +205,7 @@ Partial Class StageEdit
         Me.TableLayoutPanel1.SetColumnSpan(Me.imgselStage, 2)
         Me.imgselStage.FileName = ""
         Me.imgselStage.Font = New Font("メイリオ", 9.75!, FontStyle.Regular, GraphicsUnit.Point)
-        Me.imgselStage.ImageType = 1
+        Me.imgselStage.ImageType = URTheLiarEditor.EditorCommon.ImageTypes.Title
         Me.imgselStage.Location = New Point(203, 69)
         Me.imgselStage.Name = "imgselStage"
         Me.imgselStage.ProjName = ""
@@ -283,7 +283,7 @@ Partial Class StageEdit
         Me.TableLayoutPanel1.SetColumnSpan(Me.imgselPostImage, 2)
         Me.imgselPostImage.FileName = ""
         Me.imgselPostImage.Font = New Font("メイリオ", 9.75!, FontStyle.Regular, GraphicsUnit.Point)
-        Me.imgselPostImage.ImageType = 1
+        Me.imgselPostImage.ImageType = URTheLiarEditor.EditorCommon.ImageTypes.Title
         Me.imgselPostImage.Location = New Point(203, 485)
         Me.imgselPostImage.Name = "imgselPostImage"
         Me.imgselPostImage.ProjName = ""
