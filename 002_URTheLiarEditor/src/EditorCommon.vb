@@ -41,7 +41,7 @@ Module EditorCommon
     Public Function GetFullPathOfProjFiles(ProjName As String, FileName As String)
         ' ConvertProgressDialog reads the pictures through this too. For example, project "A" and
         ' "t.png" end in "EditorProjects/A.files/t.png".
-        Return IO.Path.Combine(Application.StartupPath, "EditorProjects", ProjName & ".files", FileName)
+        Return IO.Path.Combine(Application.StartupPath, ProjectsFolder, ProjName & ".files", FileName)
     End Function
 
     ''' <summary>

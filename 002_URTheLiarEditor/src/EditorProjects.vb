@@ -23,7 +23,7 @@ Public Class EditorProjects
 
         ' The file is looked up in the EditorProjects folder under the application's startup path,
         ' and Save builds the path the same way.
-        Path = IO.Path.Combine(Application.StartupPath, "EditorProjects", FileName)
+        Path = IO.Path.Combine(Application.StartupPath, ProjectsFolder, FileName)
 
         DataSet = New DataSet("EditorProjects")
 
@@ -40,7 +40,7 @@ Public Class EditorProjects
     Public Sub Save(ByVal FileName As String)
         Dim Path As String
 
-        Path = IO.Path.Combine(Application.StartupPath, "EditorProjects", FileName)
+        Path = IO.Path.Combine(Application.StartupPath, ProjectsFolder, FileName)
 
         ' Writing the schema with the data keeps the Int32 columns typed when ReadXml reads the
         ' file back with ReadSchema.

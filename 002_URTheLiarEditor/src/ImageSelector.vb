@@ -20,7 +20,7 @@ Public Class ImageSelector
             Dim SelectedFileName As String = ofdImageFile.FileName
             ' Renamed first because File.Copy without overwrite throws when the target exists.
             Dim SelectedFileSafeName As String = EnsureSafeFileName(ofdImageFile.SafeFileName)
-            Dim dirNewProjFiles As String = IO.Path.Combine(Application.StartupPath, "EditorProjects", ProjName & ".files")
+            Dim dirNewProjFiles As String = IO.Path.Combine(Application.StartupPath, ProjectsFolder, ProjName & ".files")
             If Not IO.Directory.Exists(dirNewProjFiles) Then MkDir(dirNewProjFiles)
             IO.File.Copy(SelectedFileName, IO.Path.Combine(dirNewProjFiles, SelectedFileSafeName))
             ' Set only after the copy succeeds, so a failed copy keeps the previous name.

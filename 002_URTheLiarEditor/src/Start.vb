@@ -61,7 +61,7 @@ Public Class Start
                 Exit Sub
             End If
             ' A project of the same name is kept, not overwritten with an empty one.
-            If IO.File.Exists(IO.Path.Combine(Application.StartupPath, "EditorProjects", fname & ".URTLproj")) Then
+            If IO.File.Exists(IO.Path.Combine(Application.StartupPath, ProjectsFolder, fname & ".URTLproj")) Then
                 MsgBox("同じ名前のプロジェクトが既に存在します", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -90,7 +90,7 @@ Public Class Start
     Private Sub RefreshList()
         ' The pattern names the ".URTLproj" extension that new projects are written with; on Linux
         ' the match is case-sensitive.
-        Dim files As String() = IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, "EditorProjects"), "*.URTLproj")
+        Dim files As String() = IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, ProjectsFolder), "*.URTLproj")
 
         lvwProjects.Items.Clear()
         For Each file As String In files
