@@ -169,8 +169,8 @@ Public Class StagePlay
             SpeechLines(n).VictimImage = StageSelect.ScData.GetVictimImage(StageId, R("victimId"))
             ' Every speech's victimId must match exactly one victim of this stage, or Single
             ' throws.
-            Dim r1 = VictimData.AsEnumerable.Where(Function(v) v("victimId") = R("victimId")).Single
-            SpeechLines(n).VictimName = r1("name")
+            Dim Victim = VictimData.AsEnumerable.Where(Function(v) v("victimId") = R("victimId")).Single
+            SpeechLines(n).VictimName = Victim("name")
             SpeechLines(n).SpeechContent = R("content")
             ' Lines are stacked by seq: seq 3 with height h sits at top 2h, and the panel scrolls
             ' when they overflow.

@@ -225,11 +225,11 @@ Public Class ConvertProgressDialog
         Dim vc = ProjData.DataSet.Tables("victims")
         Dim sp = ProjData.DataSet.Tables("speeches")
 
-        Dim sin As New Scenario()
-        Dim scin = sin.DataSet.Tables("scenario_info")
-        Dim scst = sin.DataSet.Tables("stages")
-        Dim scvc = sin.DataSet.Tables("victims")
-        Dim scsp = sin.DataSet.Tables("speeches")
+        Dim sc As New Scenario()
+        Dim scin = sc.DataSet.Tables("scenario_info")
+        Dim scst = sc.DataSet.Tables("stages")
+        Dim scvc = sc.DataSet.Tables("victims")
+        Dim scsp = sc.DataSet.Tables("speeches")
 
         'イベント処理を受け付ける
         Me.Refresh()
@@ -300,7 +300,7 @@ Public Class ConvertProgressDialog
         Me.Refresh()
 
         'ファイルに出力
-        sin.Save(Me.OutputFilePath)
+        sc.Save(Me.OutputFilePath)
 
         'イベント処理を受け付ける
         Me.Refresh()

@@ -53,11 +53,11 @@ Module EditorCommon
     Public Function SortTable(Table As DataTable, SortCols() As String) As DataTable
         'IDカラムの文字列をソート
         Dim ResultTable = Table.Clone()
-        Dim dvStorageItem As New DataView(Table)
+        Dim dvSorted As New DataView(Table)
         ' Entries are joined with spaces, not commas. {"seq", "DESC"} becomes "seq DESC".
-        dvStorageItem.Sort = String.Join(" ", SortCols)
+        dvSorted.Sort = String.Join(" ", SortCols)
         '1行づつResultTable（戻り値用テーブル）に出力
-        For Each Data As DataRowView In dvStorageItem
+        For Each Data As DataRowView In dvSorted
             ' Rows are copied into the cloned table, and the original Table is left unchanged.
             ResultTable.ImportRow(Data.Row)
         Next
@@ -68,19 +68,19 @@ Module EditorCommon
     ''' <summary>
     ''' データの文字列ID生成
     ''' </summary>
-    ''' <param name="ColumnCount">（オプション）文字列の長さ</param>
+    ''' <param name="Length">（オプション）文字列の長さ</param>
     ''' <returns>生成された文字列</returns>
-    Public Function GenerateIdString(Optional ColumnCount As Integer = 6) As String
+    Public Function GenerateIdString(Optional Length As Integer = 6) As String
         '作成する文字の候補
         Dim strs As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789"
 
         Dim ResultString As String = String.Empty
-        Dim roopCount As Integer
+        Dim loopCount As Integer
         ' Static keeps one generator for all calls: a new one per call is seeded from the clock
         ' and gives the same id to calls within one tick.
         Static rnd As New Random()
-        ' ColumnCount of 0 or less runs no iterations and returns an empty string.
-        For roopCount = 1 To ColumnCount
+        ' Length of 0 or less runs no iterations and returns an empty string.
+        For loopCount = 1 To Length
             ' 62 candidates each time. The default 6 characters give 62^6 = 56,800,235,584
             ' combinations. Nothing here checks against existing ids.
             ResultString = ResultString & strs.Substring(rnd.Next(strs.Length), 1)

@@ -398,13 +398,13 @@ Public Class EditorProjects
     Public Sub ReSeqSpeeches(ByVal StageId As String)
         Dim SpeechTable As DataTable
         Dim Speeches As EnumerableRowCollection(Of DataRow)
-        Dim VicCount As Integer
+        Dim SpeechCount As Integer
 
         SpeechTable = DataSet.Tables("speeches")
         Speeches = SpeechTable.AsEnumerable().Where(Function(row) row.Item("stageId") = StageId)
-        VicCount = Speeches.ToList.Count()
+        SpeechCount = Speeches.ToList.Count()
 
-        For x As Integer = 1 To VicCount
+        For x As Integer = 1 To SpeechCount
             Speeches.ToArray()(x - 1).Item("seq") = x
         Next
     End Sub

@@ -102,8 +102,8 @@ Public Class SpeechEdit
         lvwSpeeches.Items.Clear()
         For Each row In rows
             With lvwSpeeches.Items.Add(row!seq)
-                Dim row2 = ProjData.GetSingleRowFromVictims(StageEdit.StageId, row!victimId)
-                .SubItems.Add(row2!name)
+                Dim victimRow = ProjData.GetSingleRowFromVictims(StageEdit.StageId, row!victimId)
+                .SubItems.Add(victimRow!name)
                 .SubItems.Add(row!content)
             End With
         Next

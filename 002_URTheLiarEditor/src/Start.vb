@@ -55,8 +55,8 @@ Public Class Start
 
         ' InputBox returns an empty string on Cancel, so Cancel and blank input both do nothing.
         If Not String.IsNullOrEmpty(fname) Then
-            Dim invaidchars As Char() = IO.Path.GetInvalidFileNameChars()
-            If fname.IndexOfAny(invaidchars) >= 0 Then
+            Dim invalidChars As Char() = IO.Path.GetInvalidFileNameChars()
+            If fname.IndexOfAny(invalidChars) >= 0 Then
                 MsgBox("ファイル名に使用できない文字が含まれています", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
