@@ -35,10 +35,9 @@ Public Class Statistics
     End Function
 
     Public Function GetAllForScenario(ScenarioId As String) As DataRow()
-        Dim dRows = DataSet.Tables("user_stats").AsEnumerable.Where(Function(r)
-                                                                        Return r("scenarioId") = ScenarioId
-                                                                    End Function).ToArray
-        Return dRows
+        Return DataSet.Tables("user_stats").AsEnumerable.Where(Function(r)
+                                                                   Return r("scenarioId") = ScenarioId
+                                                               End Function).ToArray
     End Function
 
     Public Sub MakeDataForNewScenario(ScenarioId As String, tStages As DataTable)

@@ -10,7 +10,6 @@ Public Class PreviewImage
     End Sub
     Private Sub LoadImage(FilePath As String, Size As Size)
         Dim img As Image = Image.FromFile(FilePath)
-        Dim ImgS As Size = img.Size
         ' Keeps the frame size so the picture area equals Size. With a 16-pixel frame, a width of
         ' 640 gives Width 656.
         Dim WinSubW As Integer = Width - picMain.Width

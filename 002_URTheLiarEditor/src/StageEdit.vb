@@ -32,16 +32,14 @@ Public Class StageEdit
         ' Disposed so the next stage gets a new form: under Mono, showing this one again selects
         ' the row left selected for the previous stage before Load refreshes the list.
         VictimEdit.Dispose()
-        Dim allVictims = ProjData.GetAllVictimsByStageId(StageId)
-        RefreshVictimList(allVictims)
+        RefreshVictimList(ProjData.GetAllVictimsByStageId(StageId))
     End Sub
 
     Private Sub btnEditSpeeches_Click(sender As Object, e As EventArgs) Handles btnEditSpeeches.Click
         SpeechEdit.ShowDialog()
         ' Disposed for the same reason as VictimEdit above.
         SpeechEdit.Dispose()
-        Dim allSpeeches = ProjData.GetAllSpeechesByStageId(StageId)
-        RefreshSpeechList(allSpeeches)
+        RefreshSpeechList(ProjData.GetAllSpeechesByStageId(StageId))
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
