@@ -84,26 +84,26 @@ Public Class ConvertProgressDialog
 
         ' The checks of the info row need the row, which is listed above when missing.
         If pi.Rows.Count > 0 Then
-        'タイトル名未設定
-        If String.IsNullOrEmpty(pi.Rows(0)("title")) = True Then
-            Me.lvwErrors.Items.Add("基本情報").SubItems.Add("タイトルが未設定")
-        End If
+            'タイトル名未設定
+            If String.IsNullOrEmpty(pi.Rows(0)("title")) = True Then
+                Me.lvwErrors.Items.Add("基本情報").SubItems.Add("タイトルが未設定")
+            End If
 
-        'イベント処理を受け付ける
-        Me.Refresh()
+            'イベント処理を受け付ける
+            Me.Refresh()
 
-        '作成者名未設定
-        If String.IsNullOrEmpty(pi.Rows(0)("author")) = True Then
-            Me.lvwErrors.Items.Add("基本情報").SubItems.Add("作者名が未設定")
-        End If
+            '作成者名未設定
+            If String.IsNullOrEmpty(pi.Rows(0)("author")) = True Then
+                Me.lvwErrors.Items.Add("基本情報").SubItems.Add("作者名が未設定")
+            End If
 
-        'イベント処理を受け付ける
-        Me.Refresh()
+            'イベント処理を受け付ける
+            Me.Refresh()
 
-        'タイトルイメージ無し
-        If Me.FileExists(pi.Rows(0)("imageFile")) = False Then
-            Me.lvwErrors.Items.Add("基本情報").SubItems.Add("タイトルイメージファイルが存在しない")
-        End If
+            'タイトルイメージ無し
+            If Me.FileExists(pi.Rows(0)("imageFile")) = False Then
+                Me.lvwErrors.Items.Add("基本情報").SubItems.Add("タイトルイメージファイルが存在しない")
+            End If
         End If
 
         'イベント処理を受け付ける
