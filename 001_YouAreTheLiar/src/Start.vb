@@ -66,7 +66,7 @@ Public Class Start
             Dim scenario As New Scenario(filename)
             Dim row As DataRow = DataList.NewRow()
 
-            row("filename") = Path.GetFileName(filepath)
+            row("filename") = filename
             row("title") = scenario.GetScenarioInfo("title")
 
             DataList.Rows.Add(row)

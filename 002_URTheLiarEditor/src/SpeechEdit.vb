@@ -33,7 +33,7 @@ Public Class SpeechEdit
         row!victimId = cmbVictim.SelectedValue
         row!content = txtContent.Text
         If ProjData.UpdateSingleSpeech(row) = False Then
-            MsgBox("データの更新がエラーになりました", MsgBoxStyle.Exclamation, )
+            MsgBox("データの更新がエラーになりました", MsgBoxStyle.Exclamation)
         End If
         RefreshList()
 
