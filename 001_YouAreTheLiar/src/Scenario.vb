@@ -39,11 +39,8 @@ Public Class Scenario
                     ' The schema is stored along with the data, so column types such as Byte() and
                     ' Int32 come back unchanged.
                     DataSet.ReadXml(ms, XmlReadMode.ReadSchema)
-                    ms.Close()
                 End Using
-                cs.Close()
             End Using
-            fs.Close()
         End Using
     End Sub
 
